@@ -92,8 +92,9 @@ Partial Public Class MainWindow
 
         PiX = 0
         PiY = 0
-        ' The distance is 3.5 times half the largest X, so EscalaX 15 puts the camera at Z 52.5.
-        Camara.Position = New Point3D(PiX, PiY, EscalaX * 3.5)
+        ' The distance is 3.5 times half the largest X, so EscalaX 15 puts the camera at Z 52.5
+        ' with the slider at its start of 180. The slider's formula keeps its angle on a rebuild.
+        Slider1_ValueChanged(Nothing, Nothing)
 
         ' Clearing first keeps repeated rebuilds from stacking copies of each room.
         GrupoHabitaciones.Children.Clear()
