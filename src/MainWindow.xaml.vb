@@ -194,9 +194,9 @@ Partial Public Class MainWindow
         If Mouse.LeftButton = MouseButtonState.Pressed Then
             Dim w As Integer = MiGrid.ActualWidth
             Dim H As Integer = MiGrid.ActualHeight
-            Dim PiZ As Double = Slider1.Value
+            Dim Angulo As Double = Slider1.Value
             ' The slider runs from 0 to 360 degrees, and this turns the value into radians.
-            PiZ = PiZ / 180 * Pi
+            Angulo = Angulo / 180 * Pi
             ' Converting to Integer rounds the offset to whole pixels.
             Dim cX As Integer = Mouse.GetPosition(MiGrid).Y - Origen.Y
             Dim cY As Double = cX / H
@@ -205,14 +205,14 @@ Partial Public Class MainWindow
             PiY += cY * EscalaX * 3.5
             cX = Origen.X - Mouse.GetPosition(MiGrid).X
             cY = cX / w
-            PiX -= Cos(PiZ) * cY * EscalaX * 3.5
+            PiX -= Cos(Angulo) * cY * EscalaX * 3.5
             Dim NuevaP As Point3D = New Point3D
             ' Places the camera EscalaX * 3.5 back from (PiX, PiY, 0), against the look direction
             ' (Sin, 0, Cos) set by the slider. The same formula is in Me_MouseWheel and
             ' Slider1_ValueChanged, and the three must stay in step.
-            NuevaP.X = -Sin(PiZ) * EscalaX * 3.5 + PiX
+            NuevaP.X = -Sin(Angulo) * EscalaX * 3.5 + PiX
             NuevaP.Y = PiY
-            NuevaP.Z = -Cos(PiZ) * EscalaX * 3.5
+            NuevaP.Z = -Cos(Angulo) * EscalaX * 3.5
             Camara.Position = NuevaP
             ' Origen is reset on every move, so each step uses only the distance since the last
             ' event.
@@ -225,28 +225,28 @@ Partial Public Class MainWindow
         ' 0.95, so in then out leaves 0.9975 of the start. EscalaX sets both the camera distance
         ' and the drag scale, so zooming also changes drag speed.
         EscalaX *= (1 + e.Delta / 120 * 0.05)
-        Dim PiZ As Double = Slider1.Value
-        PiZ = PiZ / 180 * Pi
+        Dim Angulo As Double = Slider1.Value
+        Angulo = Angulo / 180 * Pi
         Dim NuevaP As Point3D
-        NuevaP.X = -Sin(PiZ) * EscalaX * 3.5 + PiX
+        NuevaP.X = -Sin(Angulo) * EscalaX * 3.5 + PiX
         NuevaP.Y = PiY
-        NuevaP.Z = -Cos(PiZ) * EscalaX * 3.5
+        NuevaP.Z = -Cos(Angulo) * EscalaX * 3.5
         Camara.Position = NuevaP
     End Sub
 
     Private Sub Slider1_ValueChanged(sender As Object, e As RoutedPropertyChangedEventArgs(Of Double)) Handles Slider1.ValueChanged
-        Dim PiZ As Double = Slider1.Value
-        PiZ = PiZ / 180 * Pi
+        Dim Angulo As Double = Slider1.Value
+        Angulo = Angulo / 180 * Pi
         Dim NuevaP As Point3D
-        NuevaP.X = Sin(PiZ)
+        NuevaP.X = Sin(Angulo)
         NuevaP.Y = 0
-        NuevaP.Z = Cos(PiZ)
+        NuevaP.Z = Cos(Angulo)
         ' The look direction stays level (Y 0), so the slider turns the view about the vertical
         ' axis only.
         Camara.LookDirection = NuevaP
-        NuevaP.X = -Sin(PiZ) * EscalaX * 3.5 + PiX
+        NuevaP.X = -Sin(Angulo) * EscalaX * 3.5 + PiX
         NuevaP.Y = PiY
-        NuevaP.Z = -Cos(PiZ) * EscalaX * 3.5
+        NuevaP.Z = -Cos(Angulo) * EscalaX * 3.5
         Camara.Position = NuevaP
     End Sub
 
