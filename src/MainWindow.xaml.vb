@@ -198,14 +198,14 @@ Partial Public Class MainWindow
             ' The slider runs from 0 to 360 degrees, and this turns the value into radians.
             Angulo = Angulo / 180 * Pi
             ' Converting to Integer rounds the offset to whole pixels.
-            Dim cX As Integer = Mouse.GetPosition(MiGrid).Y - Origen.Y
-            Dim cY As Double = cX / H
+            Dim Pixeles As Integer = Mouse.GetPosition(MiGrid).Y - Origen.Y
+            Dim Fraccion As Double = Pixeles / H
             ' A drag over the full grid height moves the camera by one camera distance. Example: H
             ' 300, a 150 px drag and EscalaX 15 give PiY += 0.5 * 52.5 = 26.25.
-            PiY += cY * EscalaX * 3.5
-            cX = Origen.X - Mouse.GetPosition(MiGrid).X
-            cY = cX / w
-            PiX -= Cos(Angulo) * cY * EscalaX * 3.5
+            PiY += Fraccion * EscalaX * 3.5
+            Pixeles = Origen.X - Mouse.GetPosition(MiGrid).X
+            Fraccion = Pixeles / w
+            PiX -= Cos(Angulo) * Fraccion * EscalaX * 3.5
             Dim NuevaP As Point3D = New Point3D
             ' Places the camera EscalaX * 3.5 back from (PiX, PiY, 0), against the look direction
             ' (Sin, 0, Cos) set by the slider. The same formula is in Me_MouseWheel and
